@@ -35,13 +35,15 @@ Partial Public Class Notepad
         Ribbon_Tab.Controls.Add(MdiForm)
 
         'New editor
+        ' BorderStyle is set before Parent: on Mono, changing it once the handle exists leaves a
+        ' stray scroll bar over the text.
         Dim NewEditor As New RichTextBoxPrintCtrl With {.Size = New Size(790, 410), _
+                                                        .BorderStyle = Windows.Forms.BorderStyle.None, _
                                                         .Parent = MdiForm, _
                                                         .ScrollBars = RichTextBoxScrollBars.ForcedVertical, _
                                                         .ShortcutsEnabled = True, _
                                                         .AllowDrop = True, _
                                                         .Dock = DockStyle.Fill, _
-                                                        .BorderStyle = BorderStyle.None, _
                                                         .ContextMenuStrip = ContextMenuStrip2}
         ' Creates the window handle now, before the tab is first shown.
         NewEditor.CreateControl()
@@ -253,8 +255,8 @@ Partial Public Class Notepad
                 If TypeOf ctrl Is RichTextBoxPrintCtrl Then
 
 
-                    ' The count is taken before RemoveAt, so the test on 2 means one tab is left
-                    ' after this close. The empty-text branch below never adds a tab.
+                    ' The count is taken before RemoveAt, so the test on 2 means no editor tab is
+                    ' left after this close, and a new one is opened.
                     Dim NbTab As Integer = Ribbon_Tab.TabCount
 
                     ' In VB, comparing a String to Nothing with = treats Nothing as an empty
@@ -284,7 +286,7 @@ Partial Public Class Notepad
 
                             Try
                                 'Dialog component
-                                SaveFileDialog1.Filter = man.GetString("strSaveFile")
+                                SaveFileDialog1.Filter = man.GetString("strSaveFilter")
                                 SaveFileDialog1.DefaultExt = "txt"
                                 SaveFileDialog1.FileName = Ribbon_Tab.SelectedTab.Text
 
@@ -344,6 +346,12 @@ Partial Public Class Notepad
                     ElseIf ctrl.Text = Nothing Then
                         tmp = Ribbon_Tab.SelectedIndex
                         Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
+
+                        If NbTab = 2 Then
+
+                            newtab()
+
+                        End If
 
                     End If
 

@@ -8,9 +8,16 @@ Partial Public Class Notepad
 
     Private Sub tabremoved_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlRemoved
         Dim ressource As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
-        ' The count is two below TabCount here but one below in tabadded_Click. Keep both offsets
-        ' in step with each other or the label will disagree after a close.
-        Dim numonglets As Integer = Ribbon_Tab.TabCount - 2
+        ' This runs while the page is being removed. When it was the last tab, SelectedIndex
+        ' still points past the end then and touching the tabs throws; the tab before it is
+        ' selected once the removal is done, and this runs again at that point.
+        If Ribbon_Tab.SelectedIndex >= Ribbon_Tab.TabCount Then
+            BeginInvoke(New ControlEventHandler(AddressOf tabremoved_Click), sender, e)
+            Exit Sub
+        End If
+        ' TabCount already leaves out the removed page here, as it already counts the added one
+        ' in tabadded_Click; the first page is the tab-count tab.
+        Dim numonglets As Integer = Ribbon_Tab.TabCount - 1
 
         ' When the count is zero or below, neither branch runs and the label keeps its previous
         ' text.
@@ -28,6 +35,8 @@ Partial Public Class Notepad
         Dim ressource As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
         Dim numonglets As Integer = Ribbon_Tab.TabCount - 1
 
+        ' When the count is zero or below, neither branch runs and the label keeps its previous
+        ' text.
         If numonglets = 1 Then
             nbonglets.Text = numonglets & Space(1) & ressource.GetString("strTabOpened")
         ElseIf numonglets > 1 Then

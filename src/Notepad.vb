@@ -27,6 +27,13 @@ Partial Public Class Notepad
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono registers a menu item's shortcut only when the item already sits in its strip,
+        ' which is not yet so while InitializeComponent applies them: they are set again here.
+        For Each item As ToolStripMenuItem In MenuStrip1.Items
+            Dim shortcut As Keys = item.ShortcutKeys
+            item.ShortcutKeys = Keys.None
+            item.ShortcutKeys = shortcut
+        Next
     End Sub
 
     'Form réécrit la méthode Dispose pour nettoyer la liste des composants.
