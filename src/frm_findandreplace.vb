@@ -19,7 +19,12 @@ Public Class frm_findandreplace
     Private Function FindNext(ByVal what As String) As Boolean
         Dim box As RichTextBoxPrintCtrl = Editor()
         If what = "" Then Return False
-        Return box.Find(what, box.SelectionStart + box.SelectionLength, RichTextBoxFinds.None) >= 0
+        Dim found As Integer = box.Find(what, box.SelectionStart + box.SelectionLength, RichTextBoxFinds.None)
+        If found < 0 Then Return False
+        box.Select(found, what.Length)
+        ' The match stays in sight while this window has the focus.
+        box.HideSelection = False
+        Return True
     End Function
 
     Private Sub btn_findnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_findnext.Click

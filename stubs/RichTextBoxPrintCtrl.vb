@@ -12,9 +12,13 @@ Public Class RichTextBoxPrintCtrl
     Public Function Print(ByVal charFrom As Integer, ByVal charTo As Integer, ByVal e As PrintPageEventArgs) As Integer
         Dim rest As String = Text.Substring(charFrom, charTo - charFrom)
         Dim fitted, lines As Integer
+        ' In points, text lands where it was measured on a printer's page too, not only on the
+        ' screen; the margins come in hundredths of an inch.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim area As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
         Using format As New StringFormat(StringFormatFlags.LineLimit)
-            e.Graphics.MeasureString(rest, Font, e.MarginBounds.Size, format, fitted, lines)
-            e.Graphics.DrawString(rest.Substring(0, fitted), Font, Brushes.Black, e.MarginBounds, format)
+            e.Graphics.MeasureString(rest, Font, area.Size, format, fitted, lines)
+            e.Graphics.DrawString(rest.Substring(0, fitted), Font, Brushes.Black, area, format)
         End Using
         ' A page too small for one line would otherwise ask for pages without end.
         If fitted = 0 Then Return charTo

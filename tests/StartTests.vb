@@ -1,5 +1,5 @@
 Imports System.Globalization
-Imports System.IO
+Imports System.Threading
 
 Public Class StartTests
 
@@ -10,10 +10,59 @@ Public Class StartTests
                 window.Show()
                 Assert.Equal({"TabPage1", "TabPage2", "TabPage3"}, window.Ribbon_Options.TabPages.Cast(Of TabPage).Select(Function(p) p.Name))
                 Assert.Equal(2, window.Ribbon_Tab.TabCount)
+                Assert.Equal(Text("strNew") & " 1", window.Ribbon_Tab.SelectedTab.Text)
                 Assert.Equal("1 " & Text("strTabOpened"), window.nbonglets.Text)
                 Assert.NotNull(Editor(window))
-                Assert.NotEmpty(window.ComboBox1.Items)
+                Assert.Contains(Editor(window).SelectionFont.Name, window.ComboBox1.Text)
                 Assert.Equal(34, window.ComboBox2.Items.Count)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CommandLineFilesOpenAsTextOrRichTextAndAnUnreadableOneSaysSo()
+        Dim text As String = NewFile("plain.txt", "some {\b plain} text")
+        Dim rich As String = NewFile("rich.rtf", "{\rtf1\ansi {\b bold} words}")
+        Run(Sub()
+                Try
+                    Arguments(text)
+                    Dim window = Start()
+                    Assert.Equal("some {\b plain} text", Editor(window).Text)
+                    Assert.Equal("plain", window.Ribbon_Tab.SelectedTab.Text)
+                    window.Close()
+
+                    Arguments(text, rich)
+                    window = Start()
+                    Assert.Equal("bold words", Editor(window).Text.TrimEnd())
+                    Editor(window).Select(0, 4)
+                    Assert.True(Editor(window).SelectionFont.Bold)
+                    Assert.Equal("rich", window.Ribbon_Tab.SelectedTab.Text)
+                    window.Close()
+
+                    Dim said As New List(Of String)
+                    AnswerMessage(said)
+                    Arguments(NewFile("missing.txt"))
+                    window = Start()
+                    Assert.Equal({Ui.Text("strMsgboxFile")}, said)
+                    window.Close()
+                Finally
+                    Arguments()
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AGermanUserReadsGerman()
+        Run(Sub()
+                Dim culture As CultureInfo = Thread.CurrentThread.CurrentUICulture
+                Try
+                    Thread.CurrentThread.CurrentUICulture = New CultureInfo("de-DE")
+                    Dim window = Start()
+                    Assert.Equal("Neu 1", window.Ribbon_Tab.SelectedTab.Text)
+                    Assert.Equal("1 Registerkarte geöffnet", window.nbonglets.Text)
+                    window.Close()
+                Finally
+                    Thread.CurrentThread.CurrentUICulture = culture
+                End Try
             End Sub)
     End Sub
 

@@ -1,3 +1,4 @@
+Imports System.Collections.ObjectModel
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
@@ -20,6 +21,7 @@ Friend Module Ui
             Dim thread As New Thread(Sub()
                                          host = New Control()
                                          host.CreateControl()
+                                         Arguments()
                                          ready.Set()
                                          Application.Run()
                                      End Sub) With {.IsBackground = True}
@@ -38,6 +40,15 @@ Friend Module Ui
         If failure IsNot Nothing Then failure.Throw()
     End Sub
 
+    ''' <summary>
+    ''' The command line that Notepad_Load reads next on this thread, as if the program were started
+    ''' with these files (none at first: the test runner's own arguments are not the program's).
+    ''' </summary>
+    Public Sub Arguments(ByVal ParamArray files As String())
+        Dim app As Object = Global.Notepad.My.MyProject.Application
+        app.GetType().GetProperty("InternalCommandLine", Hidden).SetValue(app, New ReadOnlyCollection(Of String)(files))
+    End Sub
+
     ''' <summary>A main window as the program makes it, shown, so that Notepad_Load has run.</summary>
     Public Function Start() As Global.Notepad.Notepad
         Dim window As New Global.Notepad.Notepad()
@@ -52,7 +63,12 @@ Friend Module Ui
 
     ''' <summary>Clicks a control as a user does: its Click event with its handlers.</summary>
     Public Sub Click(ByVal target As Object)
-        target.GetType().GetMethod("OnClick", Hidden).Invoke(target, {EventArgs.Empty})
+        Raise(target, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises one of a control's events, such as OnDragDrop, with its handlers.</summary>
+    Public Sub Raise(ByVal target As Object, ByVal method As String, ByVal e As EventArgs)
+        target.GetType().GetMethod(method, Hidden Or BindingFlags.FlattenHierarchy).Invoke(target, {e})
     End Sub
 
     ''' <summary>
@@ -88,6 +104,15 @@ Friend Module Ui
     ''' <summary>The string the program shows for key in the current culture.</summary>
     Public Function Text(ByVal key As String) As String
         Return New Resources.ResourceManager("Notepad.NotepadStrings", GetType(Global.Notepad.Notepad).Assembly).GetString(key)
+    End Function
+
+    ''' <summary>A new file in a folder of its own, holding content.</summary>
+    Public Function NewFile(ByVal name As String, Optional ByVal content As String = Nothing) As String
+        Dim folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "notepad-tests", Guid.NewGuid().ToString("N"))
+        IO.Directory.CreateDirectory(folder)
+        Dim path As String = IO.Path.Combine(folder, name)
+        If content IsNot Nothing Then IO.File.WriteAllText(path, content)
+        Return path
     End Function
 
 End Module
