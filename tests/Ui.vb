@@ -12,6 +12,7 @@ Imports System.Threading
 Friend Module Ui
 
     Private host As Control
+    Private ReadOnly answers As New List(Of System.Windows.Forms.Timer)
     Private Const Hidden As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
 
     ''' <summary>Runs work on the window thread and passes on what it throws.</summary>
@@ -35,6 +36,10 @@ Friend Module Ui
                             work()
                         Catch ex As Exception
                             failure = ExceptionDispatchInfo.Capture(ex)
+                        Finally
+                            ' An answer that no dialog took must not answer the next test's.
+                            answers.ForEach(Sub(timer) timer.Dispose())
+                            answers.Clear()
                         End Try
                     End Sub)
         If failure IsNot Nothing Then failure.Throw()
@@ -76,6 +81,7 @@ Friend Module Ui
     ''' </summary>
     Public Sub Answer(ByVal answer As Action(Of Form))
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        answers.Add(timer)
         AddHandler timer.Tick, Sub()
                                    Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
                                    If Not top.Modal Then Return

@@ -1,0 +1,148 @@
+Public Class EditTests
+
+    <Fact>
+    Public Sub CutCopyAndPasteFromTheRibbonAndTheEditorMenu()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.Text = "one two"
+                box.Select(0, 4)
+                Click(window.Copier)
+                box.Select(7, 0)
+                Click(window.Coller)
+                Assert.Equal("one twoone ", box.Text.TrimEnd(ControlChars.Lf))
+                box.Select(0, 4)
+                Click(window.Couper)
+                window.Item_Paste.PerformClick()
+                Assert.Equal("one twoone ", box.Text.TrimEnd(ControlChars.Lf))
+                box.Select(4, 3)
+                window.Item_Copy.PerformClick()
+                window.Item_Cut.PerformClick()
+                box.Select(0, 0)
+                Click(window.Coller)
+                Assert.StartsWith("twoone ", box.Text)
+                window.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UndoRedoAndClear()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.SelectedText = "typed"
+                Click(window.Annuler)
+                Assert.Equal("", box.Text)
+                Click(window.Suivant)
+                Assert.Equal("typed", box.Text)
+                Click(window.btn_effacer)
+                Assert.Equal("", box.Text)
+                window.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub UpperAndLowerCaseChangeOnlyTheSelection()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.Text = "Mixed Case words"
+                box.Select(0, 10)
+                window.Item_UpperCase.PerformClick()
+                Assert.Equal("MIXED CASE words", box.Text)
+                box.Select(0, 5)
+                window.Item_LowerCase.PerformClick()
+                Assert.Equal("mixed CASE words", box.Text)
+                window.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StyleButtonsToggleTheSelectionAndFollowIt()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.Text = "some words"
+                box.Select(0, 4)
+                For Each button In {window.btn_gras, window.btn_italique, window.btn_souligné, window.btn_barré}
+                    Click(button)
+                    Assert.True(button.IsPressed)
+                Next
+                Assert.Equal(FontStyle.Bold Or FontStyle.Italic Or FontStyle.Underline Or FontStyle.Strikeout, box.SelectionFont.Style)
+                Click(window.btn_gras)
+                Assert.False(window.btn_gras.IsPressed)
+                Assert.Equal(FontStyle.Italic Or FontStyle.Underline Or FontStyle.Strikeout, box.SelectionFont.Style)
+
+                box.Select(7, 0)
+                Assert.False(window.btn_italique.IsPressed)
+                box.Select(2, 0)
+                Assert.True(window.btn_italique.IsPressed)
+                window.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AMixedFontSelectionIsLeftAsItIs()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.Text = "some words"
+                box.Select(0, 4)
+                Click(window.btn_gras)
+                box.Select(0, 10)
+                Dim rtf As String = box.Rtf
+                Click(window.btn_italique)
+                Click(window.btn_gras)
+                Assert.Equal(rtf, box.Rtf)
+                window.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FontListsAndTheFontDialogSetTheSelectionFont()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.Text = "some words"
+                box.Select(0, 4)
+                Dim family = window.ComboBox1.Items.Cast(Of FontFamily).First(Function(f) f.Name <> box.SelectionFont.Name)
+                window.ComboBox1.SelectedItem = family
+                Assert.Equal(family.Name, box.SelectionFont.Name)
+                window.ComboBox2.SelectedItem = 20
+                Assert.Equal(20, box.SelectionFont.Size)
+
+                Answer(Sub(form)
+                           Dim fields = GetType(FontDialog).GetField("underlinedCheckBox", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                           CType(fields.GetValue(window.FontDialog1), CheckBox).Checked = True
+                           CType(form.AcceptButton, Button).PerformClick()
+                       End Sub)
+                Click(window.RibbonGroup3.Controls.OfType(Of Button).Single(Function(b) Not TypeOf b Is mRibbon.RibbonButton))
+                Assert.True(box.SelectionFont.Underline)
+                Assert.Equal(family.Name, box.SelectionFont.Name)
+                window.Close()
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AlignmentButtonsSetTheParagraphAndFollowIt()
+        Run(Sub()
+                Dim window = Start()
+                Dim box = Editor(window)
+                box.Text = "a paragraph"
+                box.Select(0, 1)
+                Click(window.btn_centre)
+                Assert.Equal(HorizontalAlignment.Center, box.SelectionAlignment)
+                Assert.True(window.btn_centre.IsPressed)
+                Click(window.btn_aligndroite)
+                Assert.Equal(HorizontalAlignment.Right, box.SelectionAlignment)
+                Assert.False(window.btn_centre.IsPressed)
+                Click(window.btn_aligngauche)
+                Assert.Equal(HorizontalAlignment.Left, box.SelectionAlignment)
+                ' Mono's RichTextBox ignores SelectionBullet, so font_click releases the bullet
+                ' button again at once; the click itself must still go through.
+                Click(window.btn_puces)
+                window.Close()
+            End Sub)
+    End Sub
+
+End Class
