@@ -267,7 +267,13 @@ Partial Public Class Notepad
 
     Private Sub btn_aperçu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_aperçu.Click
         PrintPreviewDialog1.Document = PrintDocument1
+        ' On Mono the preview draws through the document's own controller once printing has given
+        ' it one, and leaves its preview controller in the document afterwards, so that the next
+        ' print goes nowhere: the document starts the preview without one and ends it with a
+        ' plain one.
+        PrintDocument1.PrintController = Nothing
         PrintPreviewDialog1.ShowDialog()
+        PrintDocument1.PrintController = New StandardPrintController()
 
     End Sub
 

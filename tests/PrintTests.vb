@@ -24,13 +24,16 @@ Public Class PrintTests
     End Sub
 
     <Fact>
-    Public Sub PrintThroughTheDialogWritesAPdfAndPreviewAndPageSetupOpen()
+    Public Sub PrintThroughTheDialogAfterAPreviewWritesAPdf()
         Dim folder As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
         Dim before As Integer = If(Directory.Exists(folder), Directory.GetFiles(folder).Length, 0)
         Run(Sub()
                 Dim window = Start()
                 Editor(window).Text = "printed words"
-                Answer(Sub(form) form.Close())
+                Answer(Sub(form)
+                           form.Refresh()
+                           form.Close()
+                       End Sub, window.PrintPreviewDialog1)
                 Click(window.btn_aperçu)
                 Answer(Sub(form) form.Close())
                 Click(window.btn_miseenpage)
@@ -39,7 +42,7 @@ Public Class PrintTests
                 window.Close()
             End Sub)
         Dim waited As Integer = 0
-        While waited < 300 AndAlso (Not Directory.Exists(folder) OrElse Directory.GetFiles(folder).Length = before)
+        While waited < 600 AndAlso (Not Directory.Exists(folder) OrElse Directory.GetFiles(folder).Length = before)
             Threading.Thread.Sleep(100)
             waited += 1
         End While

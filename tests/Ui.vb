@@ -77,14 +77,15 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Gives answer the next modal window once it is up; the test's own answer to a dialog.
+    ''' Gives answer the next modal window once it is up (that one, where only is given); the
+    ''' test's own answer to a dialog.
     ''' </summary>
-    Public Sub Answer(ByVal answer As Action(Of Form))
+    Public Sub Answer(ByVal answer As Action(Of Form), Optional ByVal only As Form = Nothing)
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         answers.Add(timer)
         AddHandler timer.Tick, Sub()
-                                   Dim top As Form = Application.OpenForms(Application.OpenForms.Count - 1)
-                                   If Not top.Modal Then Return
+                                   Dim top As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(form) form.Modal AndAlso form.Visible)
+                                   If top Is Nothing OrElse (only IsNot Nothing AndAlso top IsNot only) Then Return
                                    timer.Dispose()
                                    answer(top)
                                End Sub
