@@ -35,8 +35,6 @@ Partial Public Class Notepad
         Dim ressource As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
         Dim numonglets As Integer = Ribbon_Tab.TabCount - 1
 
-        ' When the count is zero or below, neither branch runs and the label keeps its previous
-        ' text.
         If numonglets = 1 Then
             nbonglets.Text = numonglets & Space(1) & ressource.GetString("strTabOpened")
         ElseIf numonglets > 1 Then

@@ -69,7 +69,7 @@ Public Class LineNumbers_For_RichTextBox
     Private Sub Follow(ByVal sender As Object, ByVal e As EventArgs) Handles editor.TextChanged, editor.VScroll, editor.Resize, editor.FontChanged, editor.SelectionChanged
         If editor Is Nothing Then Return
         If AutoSizing Then
-            Width = TextRenderer.MeasureText(LineText(LineCount(), LineCount().ToString().Length), Font).Width + Padding.Horizontal
+            Width = TextRenderer.MeasureText(LineText(LineCount(), 0), Font).Width + Padding.Horizontal
         End If
         Invalidate()
     End Sub
