@@ -420,7 +420,8 @@ Partial Public Class Notepad
 
     Private Sub Item_CloseAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item_CloseAll.Click
         Dim page As TabPage
-        For Each page In Ribbon_Tab.TabPages
+        ' The pages are listed first: CloseTab removes them while this loop walks them.
+        For Each page In Ribbon_Tab.TabPages.Cast(Of TabPage)().ToArray()
 
             CloseTab()
 

@@ -80,22 +80,24 @@ Public Class TabTests
     End Sub
 
     <Fact>
-    Public Sub CloseAllAnsweringDontSaveTwiceLeavesOneFreshTab()
+    Public Sub CloseAllAnsweringDontSaveLeavesOneFreshTab()
         Run(Sub()
                 Dim window = Start()
                 Editor(window).Text = "one"
                 Click(window.btn_nouveau)
                 Editor(window).Text = "two"
+                Click(window.btn_nouveau)
+                Editor(window).Text = "three"
                 Dim answered As Integer = 0
                 Dim dontSave As Action(Of Form) = Sub(form)
                                                       answered += 1
-                                                      If answered < 2 Then Answer(dontSave)
+                                                      If answered < 3 Then Answer(dontSave)
                                                       Dialog().btn_notsave.PerformClick()
                                                   End Sub
                 Answer(dontSave)
                 window.Item_CloseAll.PerformClick()
                 Application.DoEvents()
-                Assert.Equal(2, answered)
+                Assert.Equal(3, answered)
                 Assert.Equal(2, window.Ribbon_Tab.TabCount)
                 Assert.Equal(1, window.Ribbon_Tab.SelectedIndex)
                 Assert.Equal("", Editor(window).Text)
