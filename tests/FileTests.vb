@@ -2,10 +2,6 @@ Imports System.IO
 
 Public Class FileTests
 
-    Private Shared Function Captions(ByVal window As Global.Notepad.Notepad) As String()
-        Return window.Ribbon_Tab.TabPages.Cast(Of TabPage).Skip(1).Select(Function(p) p.Text).ToArray()
-    End Function
-
     <Fact>
     Public Sub OpenPutsEachFileIntoANewTabByItsExtension()
         Dim plain As String = NewFile("notes.txt", "plain {\b words}")

@@ -66,6 +66,11 @@ Friend Module Ui
         Return window.Ribbon_Tab.SelectedTab.Controls.OfType(Of RichTextBoxPrintCtrl)().Single()
     End Function
 
+    ''' <summary>The captions of the editor tabs, after the tab-count tab.</summary>
+    Public Function Captions(ByVal window As Global.Notepad.Notepad) As String()
+        Return window.Ribbon_Tab.TabPages.Cast(Of TabPage).Skip(1).Select(Function(p) p.Text).ToArray()
+    End Function
+
     ''' <summary>Clicks a control as a user does: its Click event with its handlers.</summary>
     Public Sub Click(ByVal target As Object)
         Raise(target, "OnClick", EventArgs.Empty)
