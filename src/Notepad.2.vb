@@ -246,6 +246,11 @@ Partial Public Class Notepad
 
         Dim man As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
+        ' The focus leaves the editor first: on Mono, removing the last tab with the focus inside
+        ' moves it to the tab strip while the selection still points past the end, which throws
+        ' there and leaves the selection past the end for good.
+        Ribbon_Tab.Focus()
+
         ' Any error while closing is swallowed without a message.
         Try
 

@@ -95,6 +95,8 @@ Public Class TabTests
                                                       Dialog().btn_notsave.PerformClick()
                                                   End Sub
                 Answer(dontSave)
+                ' The focus is in the last tab's editor, as after typing in it.
+                Editor(window).Focus()
                 window.Item_CloseAll.PerformClick()
                 Application.DoEvents()
                 Assert.Equal(3, answered)
