@@ -15,6 +15,21 @@ Public Class StartTests
                 Assert.NotNull(Editor(window))
                 Assert.Contains(Editor(window).SelectionFont.Name, window.ComboBox1.Text)
                 Assert.Equal(34, window.ComboBox2.Items.Count)
+
+                ' Each shortcut goes through the window's own key handling, as the keyboard's does;
+                ' the dialogs of open, save and print are cancelled.
+                Dim reached As New List(Of Object)
+                For Each item As ToolStripItem In window.MenuStrip1.Items
+                    AddHandler item.Click, Sub(sender, e) reached.Add(sender)
+                Next
+                Dim keyHandling = GetType(Form).GetMethod("ProcessCmdKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                Editor(window).Focus()
+                For Each key In {Keys.N, Keys.O, Keys.S, Keys.F, Keys.H, Keys.P}
+                    If key = Keys.O OrElse key = Keys.S OrElse key = Keys.P Then Answer(Sub(form) form.Close())
+                    keyHandling.Invoke(window, {Message.Create(window.Handle, &H100, CType(key, IntPtr), IntPtr.Zero), Keys.Control Or key})
+                Next
+                Assert.Equal({window.Nshortcut, window.Oshortcut, window.Sshortcut, window.Fshortcut, window.Hshortcut, window.Pshortcut}, reached)
+                Application.OpenForms.OfType(Of Global.Notepad.frm_findandreplace)().ToList().ForEach(Sub(form) form.Close())
             End Sub)
     End Sub
 
