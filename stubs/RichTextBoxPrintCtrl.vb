@@ -6,6 +6,23 @@ Public Class RichTextBoxPrintCtrl
     Inherits RichTextBox
 
     ''' <summary>
+    ''' The selection's font. On Mono the getter takes a selection's length from the last Select
+    ''' made in code, not from a selection made with the mouse or the keyboard, and so reads other
+    ''' text once the font has split its runs; the setter selects the same range again, so that the
+    ''' getter then reads the font just set.
+    ''' </summary>
+    Public Shadows Property SelectionFont As Font
+        Get
+            Return MyBase.SelectionFont
+        End Get
+        Set(ByVal value As Font)
+            Dim start As Integer = SelectionStart, length As Integer = SelectionLength
+            MyBase.SelectionFont = value
+            [Select](start, length)
+        End Set
+    End Property
+
+    ''' <summary>
     ''' Draws the text from charFrom within e.MarginBounds, as many whole lines as fit, and returns
     ''' the index of the first character not drawn (charTo once all of it fits).
     ''' </summary>

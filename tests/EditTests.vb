@@ -77,6 +77,19 @@ Public Class EditTests
                 Assert.False(window.btn_italique.IsPressed)
                 box.Select(2, 0)
                 Assert.True(window.btn_italique.IsPressed)
+
+                ' A selection made by the editor's own mouse handling, from "beta" to the line's end.
+                box.Text = "omega beta gamma"
+                Dim at As Point = box.GetPositionFromCharIndex(6)
+                Raise(box, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, at.X + 1, at.Y + 2, 0))
+                box.Capture = True
+                Raise(box, "OnMouseMove", New MouseEventArgs(MouseButtons.Left, 0, box.Width - 1, at.Y + 2, 0))
+                box.Capture = False
+                Click(window.btn_gras)
+                Assert.True(window.btn_gras.IsPressed)
+                Click(window.btn_gras)
+                box.Select(6, 10)
+                Assert.Equal(FontStyle.Regular, box.SelectionFont.Style)
                 window.Close()
             End Sub)
     End Sub
