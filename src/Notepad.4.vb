@@ -222,6 +222,8 @@ Partial Public Class Notepad
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf (ctrl) Is RichTextBoxPrintCtrl Then
                 ctrl.Undo()
+                ' Mono's editor does not repaint the lines that Undo and Redo change.
+                ctrl.Invalidate()
             End If
         Next
     End Sub
@@ -230,7 +232,7 @@ Partial Public Class Notepad
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf (ctrl) Is RichTextBoxPrintCtrl Then
                 ctrl.Redo()
-
+                ctrl.Invalidate()
             End If
         Next
     End Sub
