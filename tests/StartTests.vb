@@ -6,6 +6,8 @@ Public Class StartTests
     <Fact>
     Public Sub StartShowsTheRibbonOneEditorTabAndTheFontLists()
         Run(Sub()
+                ' A fresh default window: another test may have used it already.
+                Global.Notepad.My.MyProject.Forms.Notepad = Nothing
                 Dim window As Global.Notepad.Notepad = Global.Notepad.My.MyProject.Forms.Notepad
                 window.Show()
                 Assert.Equal({"TabPage1", "TabPage2", "TabPage3"}, window.Ribbon_Options.TabPages.Cast(Of TabPage).Select(Function(p) p.Name))
