@@ -86,19 +86,23 @@ Partial Public Class Notepad
                                                                 .ParentRichTextBox = NewEditor}
         MdiForm.Controls.Add(LineNrs1)
 
-        ' Each button handler below is attached again on every call. After n tabs have been
-        ' created, one click runs font_click n times.
         AddHandler NewEditor.DragEnter, AddressOf lstTarget_DragEnter
         AddHandler NewEditor.DragDrop, AddressOf lstTarget_DragDrop
         AddHandler NewEditor.SelectionChanged, AddressOf TxtCtrlRtfSelectionChanged
-        AddHandler btn_gras.Click, AddressOf font_click
-        AddHandler btn_italique.Click, AddressOf font_click
-        AddHandler btn_souligné.Click, AddressOf font_click
-        AddHandler btn_barré.Click, AddressOf font_click
-        AddHandler btn_aligngauche.Click, AddressOf font_click
-        AddHandler btn_centre.Click, AddressOf font_click
-        AddHandler btn_aligndroite.Click, AddressOf font_click
-        AddHandler btn_puces.Click, AddressOf font_click
+        ' The buttons belong to the window, not to the tab, so they get font_click once, with the
+        ' first tab.
+        Static buttonsHooked As Boolean
+        If Not buttonsHooked Then
+            AddHandler btn_gras.Click, AddressOf font_click
+            AddHandler btn_italique.Click, AddressOf font_click
+            AddHandler btn_souligné.Click, AddressOf font_click
+            AddHandler btn_barré.Click, AddressOf font_click
+            AddHandler btn_aligngauche.Click, AddressOf font_click
+            AddHandler btn_centre.Click, AddressOf font_click
+            AddHandler btn_aligndroite.Click, AddressOf font_click
+            AddHandler btn_puces.Click, AddressOf font_click
+            buttonsHooked = True
+        End If
 
     End Sub
 
