@@ -281,12 +281,12 @@ Partial Public Class Notepad
                     ' text unchanged.
                     Dim fontobj As Font = control.SelectionFont
                     Dim styleobj As FontStyle = fontobj.Style
-                    ' Adding or subtracting the Bold value toggles the flag correctly only while
-                    ' IsPressed matches the selection's current Bold state.
+                    ' A button that is up sets the flag and a pressed one clears it, whatever
+                    ' the selection already holds.
                     If btn_gras.IsPressed = False Then
-                        styleobj = CType(CType(0 + styleobj, Integer) + FontStyle.Bold, FontStyle)
+                        styleobj = styleobj Or FontStyle.Bold
                     Else
-                        styleobj = CType(0 + (styleobj - FontStyle.Bold), FontStyle)
+                        styleobj = styleobj And Not FontStyle.Bold
 
                     End If
                     ' Family and size are kept; only the style changes.

@@ -21,17 +21,16 @@ Partial Public Class Notepad
                     ' and leaves the selection as it was.
                     Dim actuelFont As Font = ctrl.SelectionFont()
                     Dim nouvelStyle As FontStyle = actuelFont.Style
-                    ' The pressed state decides whether the flag is added or removed. The
-                    ' arithmetic only sets or clears the flag while that state agrees with the
-                    ' selection's current style.
+                    ' The pressed state decides whether the flag is set or cleared, whatever
+                    ' the selection already holds.
                     If Not btn_italique.IsPressed Then
-                        ' FontStyle is a flag enum. With Bold (1) selected, adding Italic (2)
+                        ' FontStyle is a flag enum. With Bold (1) selected, setting Italic (2)
                         ' gives 3, which is Bold and Italic.
-                        nouvelStyle = 0 + nouvelStyle + FontStyle.Italic
+                        nouvelStyle = nouvelStyle Or FontStyle.Italic
                     Else
-                        ' With Bold and Italic selected (3), subtracting Italic (2) leaves 1,
+                        ' With Bold and Italic selected (3), clearing Italic (2) leaves 1,
                         ' which is Bold alone.
-                        nouvelStyle = 0 + (nouvelStyle - FontStyle.Italic)
+                        nouvelStyle = nouvelStyle And Not FontStyle.Italic
                     End If
 
                     ' A Font cannot be changed in place, so a new one is built from the old family
@@ -58,9 +57,9 @@ Partial Public Class Notepad
                     Dim actuelFont As Font = ctrl.SelectionFont()
                     Dim nouvelStyle As FontStyle = actuelFont.Style
                     If Not btn_souligné.IsPressed Then
-                        nouvelStyle = 0 + nouvelStyle + FontStyle.Underline
+                        nouvelStyle = nouvelStyle Or FontStyle.Underline
                     Else
-                        nouvelStyle = 0 + (nouvelStyle - FontStyle.Underline)
+                        nouvelStyle = nouvelStyle And Not FontStyle.Underline
                     End If
 
                     ctrl.selectionfont = New Font(actuelFont.FontFamily, actuelFont.Size, nouvelStyle)
@@ -84,9 +83,9 @@ Partial Public Class Notepad
                     Dim actuelFont As Font = ctrl.SelectionFont()
                     Dim nouvelStyle As FontStyle = actuelFont.Style
                     If Not btn_barré.IsPressed Then
-                        nouvelStyle = 0 + nouvelStyle + FontStyle.Strikeout
+                        nouvelStyle = nouvelStyle Or FontStyle.Strikeout
                     Else
-                        nouvelStyle = 0 + (nouvelStyle - FontStyle.Strikeout)
+                        nouvelStyle = nouvelStyle And Not FontStyle.Strikeout
                     End If
 
                     ctrl.selectionfont = New Font(actuelFont.FontFamily, actuelFont.Size, nouvelStyle)

@@ -90,6 +90,24 @@ Public Class EditTests
                 Click(window.btn_gras)
                 box.Select(6, 10)
                 Assert.Equal(FontStyle.Regular, box.SelectionFont.Style)
+
+                ' Back in a tab whose selection has the style, after the buttons followed another
+                ' tab: the button is up, and its click keeps the style rather than adding it again.
+                Click(window.btn_nouveau)
+                Dim other = Editor(window)
+                other.Text = "styled"
+                other.Select(0, 6)
+                Dim expected As FontStyle = FontStyle.Regular
+                For Each pair In {(window.btn_gras, FontStyle.Bold), (window.btn_italique, FontStyle.Italic), (window.btn_souligné, FontStyle.Underline), (window.btn_barré, FontStyle.Strikeout)}
+                    Click(pair.Item1)
+                    expected = expected Or pair.Item2
+                    window.Ribbon_Tab.SelectTab(1)
+                    box.Select(box.SelectionStart + 1, 0)
+                    window.Ribbon_Tab.SelectTab(2)
+                    Assert.False(pair.Item1.IsPressed)
+                    Click(pair.Item1)
+                    Assert.Equal(expected, other.SelectionFont.Style)
+                Next
                 window.Close()
             End Sub)
     End Sub
