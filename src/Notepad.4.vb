@@ -100,17 +100,16 @@ Partial Public Class Notepad
 
 
     ''' <summary>
-    ''' Applies the chosen family, keeping the selection's size and style. Nothing here catches an
-    ''' exception from a missing selection font.
+    ''' Applies the chosen family, keeping the selection's size and style. A selection of several
+    ''' fonts has no selection font and is left as it is, as the style buttons leave it.
     ''' </summary>
     Private Sub ComboBox1_SelectedValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedValueChanged
         Dim ctrl
         For Each ctrl In Ribbon_Tab.SelectedTab.Controls
             If TypeOf (ctrl) Is RichTextBoxPrintCtrl Then
 
-                ' Combo items must be FontFamily objects. CInt rounds the size to an even integer
-                ' on a tie, so 10.5 becomes 10 and 11.5 becomes 12.
-                ctrl.SelectionFont = New Font(CType(ComboBox1.SelectedItem, FontFamily), CInt(ctrl.SelectionFont.Size), CType(ctrl.SelectionFont.Style, FontStyle))
+                ' Combo items must be FontFamily objects. The size is kept as it is, 10.5 included.
+                If ctrl.SelectionFont IsNot Nothing Then ctrl.SelectionFont = New Font(CType(ComboBox1.SelectedItem, FontFamily), ctrl.SelectionFont.Size, CType(ctrl.SelectionFont.Style, FontStyle))
 
             End If
         Next
@@ -124,7 +123,7 @@ Partial Public Class Notepad
 
                 ' Single.Parse uses the current culture, so the item text must follow its number
                 ' format. "10,5" parses only under a comma-decimal culture.
-                ctrl.SelectionFont = New Font(CType(ctrl.SelectionFont.FontFamily, FontFamily), Single.Parse(ComboBox2.SelectedItem.ToString()), CType(ctrl.SelectionFont.Style, FontStyle))
+                If ctrl.SelectionFont IsNot Nothing Then ctrl.SelectionFont = New Font(CType(ctrl.SelectionFont.FontFamily, FontFamily), Single.Parse(ComboBox2.SelectedItem.ToString()), CType(ctrl.SelectionFont.Style, FontStyle))
             End If
         Next
     End Sub

@@ -150,6 +150,17 @@ Public Class EditTests
                 Click(window.RibbonGroup3.Controls.OfType(Of Button).Single(Function(b) Not TypeOf b Is mRibbon.RibbonButton))
                 Assert.True(box.SelectionFont.Underline)
                 Assert.Equal(family.Name, box.SelectionFont.Name)
+
+                ' A fractional size stays as it is, and a selection of several fonts is left alone.
+                box.Select(5, 5)
+                box.SelectionFont = New Font(box.SelectionFont.FontFamily, 10.5F)
+                window.ComboBox1.SelectedItem = window.ComboBox1.Items.Cast(Of FontFamily).First(Function(f) f.Name <> family.Name)
+                Assert.Equal(10.5F, box.SelectionFont.Size)
+                box.Select(0, 10)
+                Dim rtf As String = box.Rtf
+                window.ComboBox1.SelectedItem = family
+                window.ComboBox2.SelectedItem = 12
+                Assert.Equal(rtf, box.Rtf)
                 window.Close()
             End Sub)
     End Sub
