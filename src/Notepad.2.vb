@@ -135,34 +135,34 @@ Partial Public Class Notepad
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
 
                 Try
-                    Dim MyEncoding As New System.Text.UTF7Encoding
+                    Dim MyEncoding As New System.Text.UTF8Encoding
 
                     ' The third argument turns on encoding detection, so a byte order mark in the
-                    ' file overrides the UTF-7 encoding passed here.
+                    ' file overrides the UTF-8 encoding passed here.
                     Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, MyEncoding, True)
                         ContentFile = filereader.ReadToEnd
 
                         ' This second reader is closed but never read from. The content comes only
                         ' from filereader.
-                        Dim sr As New IO.StreamReader(FName)
-                        Dim fi As New IO.FileInfo(FName)
-                        ' Matching is exact and case-sensitive, so ".TXT" or any unlisted
-                        ' extension goes to Case Else and the editor is left unchanged. The
-                        ' caption is still renamed below.
-                        Select Case fi.Extension
-                            Case ".txt", ".htm", ".html", ".xhtml"
-                                ctrl.text = ContentFile
-                                sr.Close()
-                                filereader.Close()
+                        Using sr As New IO.StreamReader(FName)
+                            Dim fi As New IO.FileInfo(FName)
+                            ' Matching ignores case. An unlisted extension goes to Case Else and the
+                            ' editor is left unchanged. The caption is still renamed below.
+                            Select Case fi.Extension.ToLowerInvariant()
+                                Case ".txt", ".htm", ".html", ".xhtml"
+                                    ctrl.text = ContentFile
+                                    sr.Close()
+                                    filereader.Close()
 
-                            Case ".rtf"
-                                ctrl.rtf = ContentFile
-                                sr.Close()
-                                filereader.Close()
+                                Case ".rtf"
+                                    ctrl.rtf = ContentFile
+                                    sr.Close()
+                                    filereader.Close()
 
-                            Case Else
+                                Case Else
 
-                        End Select
+                            End Select
+                        End Using
                     End Using
 
                 Catch ex As Exception
@@ -389,27 +389,28 @@ Partial Public Class Notepad
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
 
                 Try
-                    Dim MyEncoding As New System.Text.UTF7Encoding
+                    Dim MyEncoding As New System.Text.UTF8Encoding
 
                     Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, MyEncoding, True)
                         ContentFile = filereader.ReadToEnd
 
-                        Dim sr As New IO.StreamReader(FName)
-                        Dim fi As New IO.FileInfo(FName)
-                        Select Case fi.Extension
-                            Case ".txt", ".htm", ".html", ".xhtml"
-                                ctrl.text = ContentFile
-                                sr.Close()
-                                filereader.Close()
+                        Using sr As New IO.StreamReader(FName)
+                            Dim fi As New IO.FileInfo(FName)
+                            Select Case fi.Extension.ToLowerInvariant()
+                                Case ".txt", ".htm", ".html", ".xhtml"
+                                    ctrl.text = ContentFile
+                                    sr.Close()
+                                    filereader.Close()
 
-                            Case ".rtf"
-                                ctrl.rtf = ContentFile
-                                sr.Close()
-                                filereader.Close()
+                                Case ".rtf"
+                                    ctrl.rtf = ContentFile
+                                    sr.Close()
+                                    filereader.Close()
 
-                            Case Else
+                                Case Else
 
-                        End Select
+                            End Select
+                        End Using
                     End Using
 
                 Catch ex As Exception

@@ -157,17 +157,16 @@ Partial Public Class Notepad
         ' Every dropped file goes into the same selected tab. A later text file replaces an
         ' earlier one, and images are pasted at the caret.
         For Each Str As String In e.Data.GetData(DataFormats.FileDrop)
-            ' The extension match is case-sensitive, so ".TXT" falls to Case Else; only jpg and
-            ' jpeg have uppercase variants listed.
-            Select Case System.IO.Path.GetExtension(Str)
+            ' The extension match ignores case.
+            Select Case System.IO.Path.GetExtension(Str).ToLowerInvariant()
                 Case ".txt", ".htm", ".html", ".xhtml"
                     Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(Str)
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then
                             Dim objReader As New System.IO.StreamReader(Str)
                             ' With detectEncoding True, a byte order mark in the file overrides
-                            ' the UTF-7 default.
-                            Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF7Encoding, True)
+                            ' the UTF-8 default.
+                            Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
                                 Dim tmp_text As String = parser.ReadToEnd
                                 control.Text = tmp_text
                                 objReader.Close()
@@ -181,11 +180,15 @@ Partial Public Class Notepad
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then
                             Dim objReader As New System.IO.StreamReader(Str)
-                            Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF7Encoding, True)
+                            Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
                                 Dim tmp_text As String = parser.ReadToEnd
                                 ' The whole file is assigned as RTF markup, so it must be valid
-                                ' RTF or the assignment throws.
-                                control.rtf = tmp_text
+                                ' RTF or the assignment throws; the file then cannot be opened.
+                                Try
+                                    control.rtf = tmp_text
+                                Catch ex As Exception
+                                    MsgBox(resource.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
+                                End Try
                                 objReader.Close()
                                 parser.Close()
 

@@ -4,7 +4,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub OpenPutsEachFileIntoANewTabByItsExtension()
-        Dim plain As String = NewFile("notes.txt", "plain {\b words}")
+        Dim plain As String = NewFile("notes.txt", "plain {\b words} 1+1 café")
         Dim page As String = NewFile("page.html", "<p>markup</p>")
         Dim rich As String = NewFile("letter.rtf", "{\rtf1\ansi {\i tilted} end}")
         Dim other As String = NewFile("data.log", "not shown")
@@ -23,7 +23,7 @@ Public Class FileTests
                 window.Ribbon_Tab.SelectTab(3)
                 Assert.Equal("<p>markup</p>", Editor(window).Text)
                 window.Ribbon_Tab.SelectTab(2)
-                Assert.Equal("plain {\b words}", Editor(window).Text)
+                Assert.Equal("plain {\b words} 1+1 café", Editor(window).Text)
                 window.Close()
             End Sub)
     End Sub
@@ -61,7 +61,7 @@ Public Class FileTests
 
     <Fact>
     Public Sub DroppedFilesLoadByTypeAndAnUnknownTypeSaysSo()
-        Dim plain As String = NewFile("dropped.txt", "dropped text")
+        Dim plain As String = NewFile("dropped.txt", "dropped 1+1 café")
         Dim rich As String = NewFile("dropped.rtf", "{\rtf1\ansi {\b strong} text}")
         Dim picture As String = NewFile("dropped.png")
         Using image As New Bitmap(4, 4)
@@ -80,7 +80,7 @@ Public Class FileTests
                 Assert.Equal(DragDropEffects.None, entering.Effect)
 
                 Raise(box, "OnDragDrop", drop(plain))
-                Assert.Equal("dropped text", box.Text)
+                Assert.Equal("dropped 1+1 café", box.Text)
                 Assert.Equal("dropped.txt", window.Ribbon_Tab.SelectedTab.Text)
                 Raise(box, "OnDragDrop", drop(rich))
                 Assert.Equal("strong text", box.Text.TrimEnd())

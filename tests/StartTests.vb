@@ -37,13 +37,13 @@ Public Class StartTests
 
     <Fact>
     Public Sub CommandLineFilesOpenAsTextOrRichTextAndAnUnreadableOneSaysSo()
-        Dim text As String = NewFile("plain.txt", "some {\b plain} text")
+        Dim text As String = NewFile("plain.txt", "some {\b plain} 1+1 café")
         Dim rich As String = NewFile("rich.rtf", "{\rtf1\ansi {\b bold} words}")
         Run(Sub()
                 Try
                     Arguments(text)
                     Dim window = Start()
-                    Assert.Equal("some {\b plain} text", Editor(window).Text)
+                    Assert.Equal("some {\b plain} 1+1 café", Editor(window).Text)
                     Assert.Equal("plain", window.Ribbon_Tab.SelectedTab.Text)
                     window.Close()
 
