@@ -206,14 +206,13 @@ Partial Public Class Notepad
                         Dim RtfData As String = ctrl.Rtf
                         Dim newFile As String = SaveFileDialog1.FileName
 
-                        ' The file is created or truncated here, before its extension is checked.
-                        Dim sw As New IO.StreamWriter(newFile)
-
+                        ' The file is created or truncated only once its extension, in any case,
+                        ' is one of the listed types; another type leaves it as it was.
                         Dim fi As New IO.FileInfo(newFile)
 
-                        Select Case fi.Extension
+                        Select Case fi.Extension.ToLowerInvariant()
                             Case ".txt", ".htm", ".html", ".xhtml"
-                                With sw
+                                With New IO.StreamWriter(newFile)
                                     ' WriteLine adds a line terminator, so the file ends with one
                                     ' more newline than the editor holds.
                                     .WriteLine(TxtData)
@@ -221,13 +220,14 @@ Partial Public Class Notepad
                                 End With
 
                             Case ".rtf"
-                                With sw
+                                With New IO.StreamWriter(newFile)
                                     .WriteLine(RtfData)
                                     .Close()
                                 End With
 
                             Case Else
-
+                                MsgBox(man.GetString("strMsgboxError"), MsgBoxStyle.Critical)
+                                Exit Sub
 
                         End Select
 
@@ -307,38 +307,40 @@ Partial Public Class Notepad
                                     Dim RtfData As String = ctrl.Rtf
                                     Dim newFile As String = SaveFileDialog1.FileName
 
-                                    Dim sw As New IO.StreamWriter(newFile)
-
                                     Dim fi As New IO.FileInfo(newFile)
 
-                                    Select Case fi.Extension
+                                    Select Case fi.Extension.ToLowerInvariant()
                                         Case ".txt", ".htm", ".html", ".xhtml"
-                                            With sw
+                                            With New IO.StreamWriter(newFile)
                                                 .WriteLine(TxtData)
                                                 .Close()
                                             End With
 
                                         Case ".rtf"
-                                            With sw
+                                            With New IO.StreamWriter(newFile)
                                                 .WriteLine(RtfData)
                                                 .Close()
                                             End With
 
 
                                         Case Else
-
+                                            MsgBox(man.GetString("strMsgboxError"), MsgBoxStyle.Critical)
+                                            Exit Sub
 
                                     End Select
                                     Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileNameWithoutExtension(newFile)
 
+                                Else
+                                    Exit Sub
                                 End If
 
                             Catch ex As Exception
                                 MsgBox(man.GetString("strMsgboxError"), MsgBoxStyle.Critical)
+                                Exit Sub
                             End Try
 
-                            ' The tab is removed whether or not the save dialog was confirmed or
-                            ' the write succeeded.
+                            ' The tab is removed only once its text is written: a cancelled save
+                            ' dialog, an unlisted type or a failed write keep it open.
                             tmp = Ribbon_Tab.SelectedIndex
                             Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
 

@@ -60,6 +60,22 @@ Public Class TabTests
                 Assert.Equal(3, window.Ribbon_Tab.TabCount)
                 Assert.Equal("""New 2"" " & Text("strNonSavedModif") & vbNewLine & Text("strWhatDo"), Dialog().lbl_task.Text)
 
+                ' Save, then a cancelled save dialog or a type that is not written, keeps the tab.
+                Dim unlisted As String = NewFile("kept.log")
+                Dim said As New List(Of String)
+                For Each path As String In {Nothing, unlisted}
+                    Answer(Sub(form)
+                               AnswerFile(window.SaveFileDialog1, path, If(path Is Nothing, Nothing, said))
+                               Dialog().btn_save.PerformClick()
+                           End Sub)
+                    Click(window.btn_suppronglet)
+                    Application.DoEvents()
+                Next
+                Assert.Equal({"New 1", "New 2"}, Captions(window))
+                Assert.Equal("draft", Editor(window).Text)
+                Assert.False(File.Exists(unlisted))
+                Assert.Equal({Text("strMsgboxError")}, said)
+
                 Answer(Sub(form)
                            AnswerFile(window.SaveFileDialog1, target)
                            Dialog().btn_save.PerformClick()

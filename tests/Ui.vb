@@ -105,11 +105,15 @@ Friend Module Ui
                End Sub)
     End Sub
 
-    ''' <summary>Answers the next file dialog with a file name and its OK button.</summary>
-    Public Sub AnswerFile(ByVal dialog As FileDialog, ByVal path As String)
+    ''' <summary>
+    ''' Answers the next file dialog with a file name and its OK button (Cancel where path is
+    ''' Nothing), then the message box after it into said, where said is given.
+    ''' </summary>
+    Public Sub AnswerFile(ByVal dialog As FileDialog, ByVal path As String, Optional ByVal said As List(Of String) = Nothing)
         Answer(Sub(form)
                    CType(GetType(FileDialog).GetField("fileNameComboBox", Hidden).GetValue(dialog), ComboBox).Text = path
-                   CType(GetType(FileDialog).GetField("openSaveButton", Hidden).GetValue(dialog), Button).PerformClick()
+                   CType(GetType(FileDialog).GetField(If(path Is Nothing, "cancelButton", "openSaveButton"), Hidden).GetValue(dialog), Button).PerformClick()
+                   If said IsNot Nothing Then AnswerMessage(said)
                End Sub)
     End Sub
 
