@@ -208,8 +208,7 @@ Partial Public Class Notepad
                         End If
                     Next
                 Case Else
-                    ' 64 is MsgBoxStyle.Information.
-                    MsgBox(resource.GetString("strMsgboxNoType"), 64)
+                    MsgBox(resource.GetString("strMsgboxNoType"), MsgBoxStyle.Information)
             End Select
 
         Next
