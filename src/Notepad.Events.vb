@@ -257,7 +257,7 @@ Partial Public Class Notepad
                 ' For a mixed-font selection the dialog opens with Nothing rather than a current
                 ' font.
                 If control.SelectionFont IsNot Nothing Then FontDialog1.Font =
-                    CType(control.SelectionFont, Font) Else _
+                    control.SelectionFont Else _
                     FontDialog1.Font = Nothing
                 FontDialog1.ShowApply = True
                 If FontDialog1.ShowDialog() = DialogResult.OK Then

@@ -28,7 +28,7 @@ Partial Public Class Notepad
 
         ' The caption is the "strNew" resource string, a space and nbOnglet. For example, when
         ' nbOnglet is 3 the caption ends in " 3".
-        Dim MdiForm As New RibbonTab With {.Text = man.GetString("strNew") & Space(1) & CStr(nbOnglet), _
+        Dim MdiForm As New RibbonTab With {.Text = man.GetString("strNew") & Space(1) & nbOnglet, _
                                             .AllowDrop = True}
 
 
