@@ -167,8 +167,7 @@ Partial Public Class Notepad
                             ' With detectEncoding True, a byte order mark in the file overrides
                             ' the UTF-8 default.
                             Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
-                                Dim tmp_text As String = parser.ReadToEnd
-                                control.Text = tmp_text
+                                control.Text = parser.ReadToEnd
                                 objReader.Close()
                                 parser.Close()
 

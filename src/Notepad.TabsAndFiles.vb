@@ -135,11 +135,9 @@ Partial Public Class Notepad
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
 
                 Try
-                    Dim MyEncoding As New System.Text.UTF8Encoding
-
                     ' The third argument turns on encoding detection, so a byte order mark in the
                     ' file overrides the UTF-8 encoding passed here.
-                    Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, MyEncoding, True)
+                    Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, New System.Text.UTF8Encoding, True)
                         ContentFile = filereader.ReadToEnd
 
                         ' This second reader is closed but never read from. The content comes only
@@ -391,9 +389,7 @@ Partial Public Class Notepad
             If TypeOf ctrl Is RichTextBoxPrintCtrl Then
 
                 Try
-                    Dim MyEncoding As New System.Text.UTF8Encoding
-
-                    Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, MyEncoding, True)
+                    Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, New System.Text.UTF8Encoding, True)
                         ContentFile = filereader.ReadToEnd
 
                         Using sr As New IO.StreamReader(FName)
@@ -441,7 +437,7 @@ Partial Public Class Notepad
         newtab()
 
         Dim lecture As String
-        Dim SearchFont, searchSize, size As Integer
+        Dim size As Integer
         Dim nfont As FontFamily
 
         For Each ctrl As Object In Ribbon_Tab.SelectedTab.Controls
@@ -461,14 +457,12 @@ Partial Public Class Notepad
 
                 ' FindStringExact compares against the "Name" display member. An unknown font
                 ' gives -1, which clears the selection.
-                SearchFont = ComboBox1.FindStringExact(ctrl.SelectionFont.Name)
-                ComboBox1.SelectedIndex = SearchFont
+                ComboBox1.SelectedIndex = ComboBox1.FindStringExact(ctrl.SelectionFont.Name)
 
                 ' SelectionFont.Size is a Single, and the list holds only even sizes from 6 to 72
                 ' (34 entries). A size such as 8.25 is not found, so the index is -1 and no size
                 ' is selected.
-                searchSize = ComboBox2.FindStringExact(ctrl.SelectionFont.Size)
-                ComboBox2.SelectedIndex = searchSize
+                ComboBox2.SelectedIndex = ComboBox2.FindStringExact(ctrl.SelectionFont.Size)
 
             End If
 
