@@ -163,12 +163,10 @@ Partial Public Class Notepad
                     Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(Str)
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then
-                            Dim objReader As New System.IO.StreamReader(Str)
                             ' With detectEncoding True, a byte order mark in the file overrides
                             ' the UTF-8 default.
                             Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
                                 control.Text = parser.ReadToEnd
-                                objReader.Close()
                                 parser.Close()
 
                             End Using
@@ -178,7 +176,6 @@ Partial Public Class Notepad
                     Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(Str)
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then
-                            Dim objReader As New System.IO.StreamReader(Str)
                             Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
                                 Dim tmp_text As String = parser.ReadToEnd
                                 ' The whole file is assigned as RTF markup, so it must be valid
@@ -188,7 +185,6 @@ Partial Public Class Notepad
                                 Catch ex As Exception
                                     MsgBox(resource.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
                                 End Try
-                                objReader.Close()
                                 parser.Close()
 
                             End Using

@@ -140,27 +140,21 @@ Partial Public Class Notepad
                     Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, New System.Text.UTF8Encoding, True)
                         ContentFile = filereader.ReadToEnd
 
-                        ' This second reader is closed but never read from. The content comes only
-                        ' from filereader.
-                        Using sr As New IO.StreamReader(FName)
-                            Dim fi As New IO.FileInfo(FName)
-                            ' Matching ignores case. An unlisted extension goes to Case Else and the
-                            ' editor is left unchanged. The caption is still renamed below.
-                            Select Case fi.Extension.ToLowerInvariant()
-                                Case ".txt", ".htm", ".html", ".xhtml"
-                                    ctrl.text = ContentFile
-                                    sr.Close()
-                                    filereader.Close()
+                        Dim fi As New IO.FileInfo(FName)
+                        ' Matching ignores case. An unlisted extension goes to Case Else and the
+                        ' editor is left unchanged. The caption is still renamed below.
+                        Select Case fi.Extension.ToLowerInvariant()
+                            Case ".txt", ".htm", ".html", ".xhtml"
+                                ctrl.text = ContentFile
+                                filereader.Close()
 
-                                Case ".rtf"
-                                    ctrl.rtf = ContentFile
-                                    sr.Close()
-                                    filereader.Close()
+                            Case ".rtf"
+                                ctrl.rtf = ContentFile
+                                filereader.Close()
 
-                                Case Else
+                            Case Else
 
-                            End Select
-                        End Using
+                        End Select
                     End Using
 
                 Catch ex As Exception
@@ -392,23 +386,19 @@ Partial Public Class Notepad
                     Using filereader As New Microsoft.VisualBasic.FileIO.TextFieldParser(FName, New System.Text.UTF8Encoding, True)
                         ContentFile = filereader.ReadToEnd
 
-                        Using sr As New IO.StreamReader(FName)
-                            Dim fi As New IO.FileInfo(FName)
-                            Select Case fi.Extension.ToLowerInvariant()
-                                Case ".txt", ".htm", ".html", ".xhtml"
-                                    ctrl.text = ContentFile
-                                    sr.Close()
-                                    filereader.Close()
+                        Dim fi As New IO.FileInfo(FName)
+                        Select Case fi.Extension.ToLowerInvariant()
+                            Case ".txt", ".htm", ".html", ".xhtml"
+                                ctrl.text = ContentFile
+                                filereader.Close()
 
-                                Case ".rtf"
-                                    ctrl.rtf = ContentFile
-                                    sr.Close()
-                                    filereader.Close()
+                            Case ".rtf"
+                                ctrl.rtf = ContentFile
+                                filereader.Close()
 
-                                Case Else
+                            Case Else
 
-                            End Select
-                        End Using
+                        End Select
                     End Using
 
                 Catch ex As Exception
