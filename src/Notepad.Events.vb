@@ -26,9 +26,9 @@ Partial Public Class Notepad
         ElseIf numonglets > 1 Then
             nbonglets.Text = numonglets & Space(1) & ressource.GetString("strTabsOpened")
         End If
-        ' Only when tmp is above 1 does this select the tab just before index tmp.
-        If tmp > 1 Then
-            Ribbon_Tab.SelectTab(tmp - 1)
+        ' Only when closedTabIndex is above 1 does this select the tab just before it.
+        If closedTabIndex > 1 Then
+            Ribbon_Tab.SelectTab(closedTabIndex - 1)
         End If
     End Sub
     Private Sub tabadded_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.ControlEventArgs) Handles Ribbon_Tab.ControlAdded
@@ -118,7 +118,7 @@ Partial Public Class Notepad
   ByVal e As System.Drawing.Printing.PrintEventArgs) _
   Handles PrintDocument1.BeginPrint
         ' Resetting to 0 makes each print job start from the first character.
-        checkPrint = 0
+        nextCharToPrint = 0
     End Sub
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, _
        ByVal e As System.Drawing.Printing.PrintPageEventArgs) _
@@ -127,8 +127,8 @@ Partial Public Class Notepad
             If TypeOf control Is RichTextBoxPrintCtrl Then
                 ' The returned offset is where the next page resumes. For example, 5000 characters
                 ' with 1800 fitting on page one returns 1800, so another page is requested.
-                checkPrint = control.Print(checkPrint, control.TextLength, e)
-                If checkPrint < control.TextLength Then
+                nextCharToPrint = control.Print(nextCharToPrint, control.TextLength, e)
+                If nextCharToPrint < control.TextLength Then
                     e.HasMorePages = True
                 Else
                     e.HasMorePages = False
@@ -156,16 +156,16 @@ Partial Public Class Notepad
         Dim resource As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
         ' Every dropped file goes into the same selected tab. A later text file replaces an
         ' earlier one, and images are pasted at the caret.
-        For Each Str As String In e.Data.GetData(DataFormats.FileDrop)
+        For Each droppedFile As String In e.Data.GetData(DataFormats.FileDrop)
             ' The extension match ignores case.
-            Select Case System.IO.Path.GetExtension(Str).ToLowerInvariant()
+            Select Case System.IO.Path.GetExtension(droppedFile).ToLowerInvariant()
                 Case ".txt", ".htm", ".html", ".xhtml"
-                    Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(Str)
+                    Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(droppedFile)
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then
                             ' With detectEncoding True, a byte order mark in the file overrides
                             ' the UTF-8 default.
-                            Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
+                            Using parser As New FileIO.TextFieldParser(droppedFile, New System.Text.UTF8Encoding, True)
                                 control.Text = parser.ReadToEnd
                                 parser.Close()
 
@@ -173,15 +173,15 @@ Partial Public Class Notepad
                         End If
                     Next
                 Case ".rtf"
-                    Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(Str)
+                    Ribbon_Tab.SelectedTab.Text = System.IO.Path.GetFileName(droppedFile)
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then
-                            Using parser As New FileIO.TextFieldParser(Str, New System.Text.UTF8Encoding, True)
-                                Dim tmp_text As String = parser.ReadToEnd
+                            Using parser As New FileIO.TextFieldParser(droppedFile, New System.Text.UTF8Encoding, True)
+                                Dim rtfText As String = parser.ReadToEnd
                                 ' The whole file is assigned as RTF markup, so it must be valid
                                 ' RTF or the assignment throws; the file then cannot be opened.
                                 Try
-                                    control.rtf = tmp_text
+                                    control.rtf = rtfText
                                 Catch ex As Exception
                                     MsgBox(resource.GetString("strMsgboxFile"), MsgBoxStyle.Critical)
                                 End Try
@@ -193,7 +193,7 @@ Partial Public Class Notepad
                 Case ".jpg", ".JPG", ".jpeg", ".JPEG", ".png", ".tiff", ".tga", ".gif", ".jhf", ".bmp", ".tif"
                     ' The image replaces whatever was on the clipboard, then the paste below
                     ' inserts it.
-                    Clipboard.SetDataObject(System.Drawing.Bitmap.FromFile(Str))
+                    Clipboard.SetDataObject(System.Drawing.Bitmap.FromFile(droppedFile))
                     Dim format As System.Windows.Forms.DataFormats.Format = System.Windows.Forms.DataFormats.GetFormat(System.Windows.Forms.DataFormats.Bitmap)
                     For Each control As Object In Ribbon_Tab.SelectedTab.Controls
                         If TypeOf control Is RichTextBoxPrintCtrl Then

@@ -23,23 +23,23 @@ Partial Public Class Notepad
 
         Ribbon_Tab.ContextMenuStrip = ContextMenuStrip1
 
-        'New MdiForm
+        'New tab page
         Dim man As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
         ' The caption is the "strNew" resource string, a space and nbOnglet. For example, when
         ' nbOnglet is 3 the caption ends in " 3".
-        Dim MdiForm As New RibbonTab With {.Text = man.GetString("strNew") & Space(1) & nbOnglet, _
+        Dim NewPage As New RibbonTab With {.Text = man.GetString("strNew") & Space(1) & nbOnglet, _
                                             .AllowDrop = True}
 
 
-        Ribbon_Tab.Controls.Add(MdiForm)
+        Ribbon_Tab.Controls.Add(NewPage)
 
         'New editor
         ' BorderStyle is set before Parent: on Mono, changing it once the handle exists leaves a
         ' stray scroll bar over the text.
         Dim NewEditor As New RichTextBoxPrintCtrl With {.Size = New Size(790, 410), _
                                                         .BorderStyle = Windows.Forms.BorderStyle.None, _
-                                                        .Parent = MdiForm, _
+                                                        .Parent = NewPage, _
                                                         .ScrollBars = RichTextBoxScrollBars.ForcedVertical, _
                                                         .ShortcutsEnabled = True, _
                                                         .AllowDrop = True, _
@@ -80,11 +80,11 @@ Partial Public Class Notepad
                                                                 .Show_GridLines = True, _
                                                                 .Show_LineNrs = True, _
                                                                 .Show_MarginLines = True, _
-                                                                .Size = New Size(18, MdiForm.Height), _
+                                                                .Size = New Size(18, NewPage.Height), _
                                                                 .TabIndex = 2, _
-                                                                .Parent = MdiForm, _
+                                                                .Parent = NewPage, _
                                                                 .ParentRichTextBox = NewEditor}
-        MdiForm.Controls.Add(LineNrs1)
+        NewPage.Controls.Add(LineNrs1)
 
         AddHandler NewEditor.DragEnter, AddressOf lstTarget_DragEnter
         AddHandler NewEditor.DragDrop, AddressOf lstTarget_DragDrop
@@ -179,7 +179,7 @@ Partial Public Class Notepad
         Dim man As New System.Resources.ResourceManager("Notepad.NotepadStrings", GetType(Notepad).Assembly)
 
         Try
-            'For each Ctrl in MDIParent
+            'For each Ctrl in the selected tab
             For Each ctrl As Object In Ribbon_Tab.SelectedTab.Controls
 
                 If TypeOf ctrl Is RichTextBoxPrintCtrl Then
@@ -250,7 +250,7 @@ Partial Public Class Notepad
         ' Any error while closing is swallowed without a message.
         Try
 
-            'For each Ctrl in MDIParent
+            'For each Ctrl in the selected tab
             For Each ctrl As Object In Ribbon_Tab.SelectedTab.Controls
 
                 If TypeOf ctrl Is RichTextBoxPrintCtrl Then
@@ -272,11 +272,10 @@ Partial Public Class Notepad
                         'Quit without saving
                         If frm_dialog.DialogResult = Windows.Forms.DialogResult.Ignore Then
 
-                            ' tmp keeps the index of the tab being removed.
-                            tmp = Ribbon_Tab.SelectedIndex
+                            closedTabIndex = Ribbon_Tab.SelectedIndex
                             Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
 
-                            'If MDI closed and CountMdi = 1, new MDIForm automatically opened
+                            'If the last tab is closed, a new one is opened automatically
                             If NbTab = 2 Then
 
                                 newtab()
@@ -333,10 +332,10 @@ Partial Public Class Notepad
 
                             ' The tab is removed only once its text is written: a cancelled save
                             ' dialog, an unlisted type or a failed write keep it open.
-                            tmp = Ribbon_Tab.SelectedIndex
+                            closedTabIndex = Ribbon_Tab.SelectedIndex
                             Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
 
-                            'If MDI closed and CountMdi = 1, new MDIForm automatically opened
+                            'If the last tab is closed, a new one is opened automatically
                             If NbTab = 2 Then
 
                                 newtab()
@@ -347,7 +346,7 @@ Partial Public Class Notepad
 
 
                     ElseIf ctrl.Text = Nothing Then
-                        tmp = Ribbon_Tab.SelectedIndex
+                        closedTabIndex = Ribbon_Tab.SelectedIndex
                         Ribbon_Tab.TabPages.RemoveAt(Ribbon_Tab.SelectedIndex)
 
                         If NbTab = 2 Then

@@ -18,8 +18,8 @@ Partial Public Class Notepad
 
     '/---Compteur d'onglet -----------------\ 
     Dim nbOnglet As Integer = 0
-    Dim tmp As Integer
-    Dim checkPrint As Integer
+    Dim closedTabIndex As Integer
+    Dim nextCharToPrint As Integer
 
     ''' <summary>
     ''' Every control field above stays Nothing until InitializeComponent assigns it, so any setup
